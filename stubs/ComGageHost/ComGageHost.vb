@@ -82,7 +82,11 @@ Module ComGageHost
         Dim parts As String() = request.Split(New Char() {" "c}, 2)
         Dim command As String = parts(0)
         Dim argument As String = If(parts.Length > 1, parts(1), "")
-        Dim activeFields As String() = {"Get_ActTestOrder", "Get_ActTestScheme", "Get_ActTestStep"}
+        Dim activeField As Integer = Array.IndexOf({"Get_ActTestOrder", "Get_ActTestScheme", "Get_ActTestStep"}, command)
+        If activeField >= 0 Then
+            If ActiveOrder Is Nothing Then Return "1"
+            Return "0 " & ActiveOrder(activeField)
+        End If
 
         Select Case command
             Case "ChangeTestOrder"
@@ -90,9 +94,6 @@ Module ComGageHost
                 If order Is Nothing Then Return "1"
                 ActiveOrder = order
                 Return "0"
-            Case "Get_ActTestOrder", "Get_ActTestScheme", "Get_ActTestStep"
-                If ActiveOrder Is Nothing Then Return "1"
-                Return "0 " & ActiveOrder(Array.IndexOf(activeFields, command))
             Case "Get_TestOrderNames"
                 If nextName >= Orders.Count Then
                     nextName = 0
