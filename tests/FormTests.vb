@@ -30,11 +30,11 @@ Public Class FormTests
                                                 End SyncLock
                                             End Sub
         Host.BeginOutputReadLine()
-        WaitFor(Function() HostSaid("Listening on port "))
+        WaitFor(Function() HostSaid("Listening on port ") > 0)
         Dim port As String = HostLines().First(Function(l) l.StartsWith("Listening on port ")).Substring(18)
         Find("TextBox2").Text = port
         Click("Start_Stop")
-        WaitFor(Function() HostSaid("Client connected"))
+        WaitFor(Function() HostSaid("Client connected") > 0)
     End Sub
 
     Private Function HostLines() As String()
@@ -43,8 +43,9 @@ Public Class FormTests
         End SyncLock
     End Function
 
-    Private Function HostSaid(ByVal text As String) As Boolean
-        Return HostLines().Any(Function(l) l.StartsWith(text))
+    ''' <summary>How many of the host's lines start with text.</summary>
+    Private Function HostSaid(ByVal text As String) As Integer
+        Return HostLines().Count(Function(l) l.StartsWith(text))
     End Function
 
     Private Function Find(ByVal name As String) As Control
@@ -133,13 +134,13 @@ Public Class FormTests
     Public Sub StopAndClose_Disconnect()
         Connect()
         Click("Start_Stop")
-        WaitFor(Function() HostSaid("Client disconnected"))
+        WaitFor(Function() HostSaid("Client disconnected") > 0)
         Assert.False(Find("GroupBox1").Visible)
         Assert.Equal("Start", Find("Start_Stop").Text)
         Click("Start_Stop")
-        WaitFor(Function() HostLines().Count(Function(l) l.StartsWith("Client connected")) = 2)
+        WaitFor(Function() HostSaid("Client connected") = 2)
         Form.Close()
-        WaitFor(Function() HostLines().Count(Function(l) l.StartsWith("Client disconnected")) = 2)
+        WaitFor(Function() HostSaid("Client disconnected") = 2)
     End Sub
 
     <Fact>
