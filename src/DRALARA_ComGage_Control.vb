@@ -17,11 +17,7 @@ Module DRALARA_ComGage_Control
     Public Declare Sub Control_DeInit Lib "DRALARA_ComGage_Control" (ByVal Inst As Short)
     Public Declare Function Control_GetActCharValue Lib "DRALARA_ComGage_Control" (ByVal Inst As Short, ByVal Characteristic As Short, ByRef value As Double) As Short
     Public Declare Function Control_GetLastCharValue Lib "DRALARA_ComGage_Control" (ByVal Inst As Short, ByVal Characteristic As Short, ByRef value As Double) As Short
-    ''' <summary>
-    ''' The library name differs only in case, and Windows resolves it to the same DLL as the other
-    ''' declarations.
-    ''' </summary>
-    Public Declare Function Control_GetLastCharDateTime Lib "DRALARA_ComGage_COntrol" (ByVal Inst As Short, ByVal Characteristic As Short, ByRef DateTime As UInt32) As Short
+    Public Declare Function Control_GetLastCharDateTime Lib "DRALARA_ComGage_Control" (ByVal Inst As Short, ByVal Characteristic As Short, ByRef DateTime As UInt32) As Short
     Public Declare Function Control_GetRegister Lib "DRALARA_ComGage_Control" (ByVal Inst As Short, ByVal RegNum As Short, ByRef value As Double) As Short
     ''' <summary>
     ''' The Set declarations pass their value ByVal. Only the Get declarations use ByRef, because
