@@ -8,6 +8,8 @@
  * 2 when the host can't be resolved; 3 means no connection (or a lost one); others are the host's.
  * Build: gcc -shared -fPIC -o libDRALARA_ComGage_Control.so DRALARA_ComGage_Control.c
  */
+#define _GNU_SOURCE /* strtod_l */
+#include <locale.h>
 #include <netdb.h>
 #include <stdarg.h>
 #include <stdio.h>
@@ -95,18 +97,30 @@ lost:
     return NO_CONNECTION;
 }
 
+/* Numbers cross the wire in the C locale's form ("0.012"), whatever locale the program has set. */
+static locale_t c_numbers(void)
+{
+    static locale_t c;
+    if (!c)
+        c = newlocale(LC_NUMERIC_MASK, "C", (locale_t)0);
+    return c;
+}
+
 static short get_number(short inst, const char *name, int index, double *number)
 {
     char value[64];
     short status = call(inst, value, sizeof value, "%s %d\n", name, index);
     if (status == 0)
-        *number = strtod(value, NULL);
+        *number = strtod_l(value, NULL, c_numbers());
     return status;
 }
 
 static short set_number(short inst, const char *name, int index, double number)
 {
-    return call(inst, NULL, 0, "%s %d %.17g\n", name, index, number);
+    locale_t previous = uselocale(c_numbers());
+    short status = call(inst, NULL, 0, "%s %d %.17g\n", name, index, number);
+    uselocale(previous);
+    return status;
 }
 
 short Control_GetActCharValue(short inst, short characteristic, double *value)
@@ -197,7 +211,7 @@ short Control_Get_GTrigVal(short inst, short *characteristic, double *value)
     short status = call(inst, value_text, sizeof value_text, "Get_GTrigVal\n");
     if (status == 0) {
         *characteristic = (short)strtol(value_text, &end, 10);
-        *value = strtod(end, NULL);
+        *value = strtod_l(end, NULL, c_numbers());
     }
     return status;
 }

@@ -178,6 +178,22 @@ Public Class FormTests
         Assert.Equal("0.012", Find("lbMeaval").Text)
     End Sub
 
+    Private Declare Function setlocale Lib "libc" (ByVal category As Integer, ByVal locale As String) As IntPtr
+    Private Const LC_NUMERIC As Integer = 1
+
+    <Fact>
+    Public Sub Readings_KeepTheirDecimals_WhereTheLocaleWritesDecimalCommas()
+        Assert.NotEqual(IntPtr.Zero, setlocale(LC_NUMERIC, "de_DE.UTF-8"))
+        Try
+            Connect()
+            Host.StandardInput.WriteLine("1 0.012")
+            WaitFor(Function() Find("ListBox1").Text = "C1   /   0.012")
+        Finally
+            ' Back to the environment's locale, as mono set it at start.
+            setlocale(LC_NUMERIC, "")
+        End Try
+    End Sub
+
     <Fact>
     Public Sub SetButtons_ChangeTheCharacteristic()
         Connect()
