@@ -14,8 +14,10 @@ build: $(LIB)
 $(LIB): stubs/DRALARA_ComGage_Control.c
 	gcc -Wall -shared -fPIC -o $@ $<
 
+# -noreset: without it Xvfb resets whenever its last client leaves, and a form that opens the
+# display just then fails.
 test: $(LIB)
-	xvfb-run -a dotnet test tests/ComGageControl.Tests.vbproj
+	xvfb-run -a -s "-screen 0 1280x1024x24 -noreset" dotnet test tests/ComGageControl.Tests.vbproj
 
 run: build
 	mono src/bin/Debug/net48/ComGageControl.exe
