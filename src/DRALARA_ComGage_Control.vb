@@ -39,7 +39,7 @@ Module DRALARA_ComGage_Control
     Public Declare Function Control_Get_ActTestStep Lib "DRALARA_ComGage_Control" (ByVal Inst As Short, ByVal TestStep As StringBuilder) As Short
 
     ' TestSchemes
-    Public Declare Function Control_Get_TestOrderNames Lib "DRALARA_ComGage_Control" (ByVal Inst As Short, ByVal TestStep As StringBuilder) As Short
+    Public Declare Function Control_Get_TestOrderNames Lib "DRALARA_ComGage_Control" (ByVal Inst As Short, ByVal TestOrder As StringBuilder) As Short
     ''' <summary>
     ''' A Declare without Ansi or Unicode marshals String as ANSI, so characters outside the current
     ''' code page are replaced before they reach the controller.
